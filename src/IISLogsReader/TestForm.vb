@@ -23,7 +23,7 @@ Public Class TestForm
 
 
     Private Sub Button2_Click(sender As System.Object, e As System.EventArgs) Handles Button2.Click
-        Dim source As String() = System.IO.File.ReadAllLines(My.Application.Info.DirectoryPath & "\TEST.txt")
+        Dim source As String() = System.IO.File.ReadAllLines(Path.Combine(My.Application.Info.DirectoryPath, "TEST.txt"))
         For Each lline As String In source
             Dim lvi As New ListViewItem
 
@@ -50,7 +50,7 @@ Public Class TestForm
 
             If iEndtime <= id AndAlso id <= iDuration Then
                 Label1.Text += item.SubItems(2).Text
-                PictureBox1.BackgroundImage = System.Drawing.Bitmap.FromFile(My.Application.Info.DirectoryPath & "\" & item.SubItems(2).Text & ".bmp")
+                PictureBox1.BackgroundImage = System.Drawing.Bitmap.FromFile(Path.Combine(My.Application.Info.DirectoryPath, item.SubItems(2).Text & ".bmp"))
                 Exit For
 
 
@@ -74,6 +74,7 @@ Public Class TestForm
 
     Public Function LoadSiteContent(ByVal siteURI As String) As String
         Dim PageReader As New WebClient()
+        PageReader.BaseAddress = App.Bootstrap.SettingsAccessor.Settings.SiteBaseAddress
         Dim buffer As Byte() = PageReader.DownloadData(siteURI)
         Dim test As New UTF8Encoding()
         Return test.GetString(buffer)

@@ -17,7 +17,7 @@ Namespace My
         
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()>  _
         Protected Overrides Sub OnCreateMainForm()
-            Me.MainForm = Global.IISLogsReader.Form1
+            Me.MainForm = Global.IISLogsReader.TestForm
         End Sub
     End Class
 End Namespace

@@ -18,7 +18,7 @@ Partial Friend NotInheritable Class AppSettings
 
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)> _
     Private Shared Sub AutoSaveSettings(ByVal sender As Global.System.Object, ByVal e As Global.System.EventArgs)
-        If AppServices.Application.SaveMySettingsOnExit Then
+        If My.Application.SaveMySettingsOnExit Then
             SettingsAccessor.Settings.Save()
         End If
     End Sub
@@ -29,12 +29,21 @@ Partial Friend NotInheritable Class AppSettings
             If Not addedHandler Then
                 SyncLock addedHandlerLockObject
                     If Not addedHandler Then
-                        AddHandler AppServices.Application.Shutdown, AddressOf AutoSaveSettings
+                        AddHandler My.Application.Shutdown, AddressOf AutoSaveSettings
                         addedHandler = True
                     End If
                 End SyncLock
             End If
             Return defaultInstance
+        End Get
+    End Property
+
+    <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+     Global.System.Configuration.DefaultSettingValueAttribute("http://localhost:8765/")> _
+    Public ReadOnly Property SiteBaseAddress() As String
+        Get
+            Return CType(Me("SiteBaseAddress"), String)
         End Get
     End Property
 End Class
