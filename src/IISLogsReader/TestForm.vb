@@ -28,6 +28,7 @@ Public Class TestForm
             Dim lvi As New ListViewItem
 
             Dim entries As String() = lline.Replace(vbTab, "/").Split(",")
+            If entries.Length < 4 Then Continue For
             lvi.Text = entries(0)
             lvi.SubItems.Add(entries(1))
             lvi.SubItems.Add(entries(2))
@@ -73,11 +74,12 @@ Public Class TestForm
     End Sub
 
     Public Function LoadSiteContent(ByVal siteURI As String) As String
-        Dim PageReader As New WebClient()
-        PageReader.BaseAddress = App.Bootstrap.SettingsAccessor.Settings.SiteBaseAddress
-        Dim buffer As Byte() = PageReader.DownloadData(siteURI)
-        Dim test As New UTF8Encoding()
-        Return test.GetString(buffer)
+        Using PageReader As New WebClient()
+            PageReader.BaseAddress = App.Bootstrap.SettingsAccessor.Settings.SiteBaseAddress
+            Dim buffer As Byte() = PageReader.DownloadData(siteURI)
+            Dim test As New UTF8Encoding()
+            Return test.GetString(buffer)
+        End Using
     End Function
 
 

@@ -22,6 +22,7 @@ Class ImageComboBox
     End Property
 
     Protected Overrides Sub OnDrawItem(ByVal e As System.Windows.Forms.DrawItemEventArgs)
+        Dim foreBrush As New SolidBrush(e.ForeColor)
         Try
             '从Picker中画一个Image.
             e.DrawBackground()
@@ -42,21 +43,21 @@ Class ImageComboBox
                 If item.ImageIndex <> -1 Then
                     ' If no ImageList is set, this throws and the entry falls back to text only.
                     m_imageList.Draw(e.Graphics, bounds.Left, bounds.Top, item.ImageIndex)
-                    e.Graphics.DrawString(item.Text, e.Font, New SolidBrush(e.ForeColor), _
+                    e.Graphics.DrawString(item.Text, e.Font, foreBrush, _
                                 bounds.Left + CType(itemSize.Width, Integer), _
                                 bounds.Top)
                 Else
                     '从Picker中画一个文本.
-                    e.Graphics.DrawString(item.Text, e.Font, New SolidBrush(e.ForeColor), _
+                    e.Graphics.DrawString(item.Text, e.Font, foreBrush, _
                             CType(bounds.Left, Single), CType(bounds.Top, Single))
                 End If
             Catch
                 If e.Index <> -1 Then 'it really should be, but I still test it to make sure
                     e.Graphics.DrawString(Me.Items.Item(e.Index).ToString(), _
-                            e.Font, New SolidBrush(e.ForeColor), _
+                            e.Font, foreBrush, _
                             CType(bounds.Left, Single), CType(bounds.Top, Single))
                 Else 'otherwise there're another proble
-                    e.Graphics.DrawString(Me.Text, e.Font, New SolidBrush(e.ForeColor), _
+                    e.Graphics.DrawString(Me.Text, e.Font, foreBrush, _
                             CType(bounds.Left, Single), CType(bounds.Top, Single))
                 End If
             End Try
@@ -66,6 +67,8 @@ Class ImageComboBox
             ' Any remaining drawing error is swallowed so one entry cannot stop the list from
             ' painting.
             Exit Sub
+        Finally
+            foreBrush.Dispose()
         End Try
     End Sub
 End Class
