@@ -44,12 +44,12 @@ Public Class TestForm
         Dim id As Integer
         For i As Integer = 0 To ListView1.Items.Count - 1
             Dim item As ListViewItem = ListView1.Items(i)
-            Dim iEndtime As Integer = item.Text
+            Dim iFrom As Integer = item.Text
 
-            Dim iDuration As Integer = item.SubItems(1).Text
+            Dim iTo As Integer = item.SubItems(1).Text
             id = TextBox5.Text
 
-            If iEndtime <= id AndAlso id <= iDuration Then
+            If iFrom <= id AndAlso id <= iTo Then
                 Label1.Text += item.SubItems(2).Text
                 PictureBox1.BackgroundImage = System.Drawing.Bitmap.FromFile(Path.Combine(My.Application.Info.DirectoryPath, item.SubItems(2).Text & ".bmp"))
                 Exit For
