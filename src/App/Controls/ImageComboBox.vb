@@ -44,21 +44,21 @@ Class ImageComboBox
                     ' If no ImageList is set, this throws and the entry falls back to text only.
                     m_imageList.Draw(e.Graphics, bounds.Left, bounds.Top, item.ImageIndex)
                     e.Graphics.DrawString(item.Text, e.Font, foreBrush, _
-                                bounds.Left + CType(itemSize.Width, Integer), _
+                                bounds.Left + itemSize.Width, _
                                 bounds.Top)
                 Else
                     '从Picker中画一个文本.
                     e.Graphics.DrawString(item.Text, e.Font, foreBrush, _
-                            CType(bounds.Left, Single), CType(bounds.Top, Single))
+                            bounds.Left, bounds.Top)
                 End If
             Catch
                 If e.Index <> -1 Then 'it really should be, but I still test it to make sure
                     e.Graphics.DrawString(Me.Items.Item(e.Index).ToString(), _
                             e.Font, foreBrush, _
-                            CType(bounds.Left, Single), CType(bounds.Top, Single))
+                            bounds.Left, bounds.Top)
                 Else 'otherwise there're another proble
                     e.Graphics.DrawString(Me.Text, e.Font, foreBrush, _
-                            CType(bounds.Left, Single), CType(bounds.Top, Single))
+                            bounds.Left, bounds.Top)
                 End If
             End Try
 
