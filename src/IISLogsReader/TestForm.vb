@@ -10,7 +10,7 @@ Public Class TestForm
         Dim id As Integer = TextBox1.Text
 
         If iFrom <= id AndAlso id <= iTo Then
-            Dim result As DialogResult = MessageBox.Show("ERROR")
+            MessageBox.Show("ERROR")
         Else
             MessageBox.Show("GOOD")
         End If
@@ -70,15 +70,14 @@ Public Class TestForm
     End Sub
 
     Private Sub Button5_Click(sender As System.Object, e As System.EventArgs) Handles Button5.Click
-        TextBox7.Text = LoadSiteContent("ui/valvanor/faxpayment/cardPayment.html?merchantcartkey=" + TextBox4.Text + "")
+        TextBox7.Text = LoadSiteContent("ui/valvanor/faxpayment/cardPayment.html?merchantcartkey=" + TextBox4.Text)
     End Sub
 
     Public Function LoadSiteContent(ByVal siteURI As String) As String
         Using PageReader As New WebClient()
             PageReader.BaseAddress = App.Bootstrap.SettingsAccessor.Settings.SiteBaseAddress
             Dim buffer As Byte() = PageReader.DownloadData(siteURI)
-            Dim test As New UTF8Encoding()
-            Return test.GetString(buffer)
+            Return New UTF8Encoding().GetString(buffer)
         End Using
     End Function
 
